@@ -1,0 +1,66 @@
+Imports System.IO
+Imports System.Text
+Imports System.Security.Cryptography
+
+Public Class Rijndael
+
+    ' Key and IV could be created by the encrypter and must be known by the decrypter.
+    Private Shared _Key() As Byte = {&H0, &H1, &H2, &H3, &H4, &H5, &H6, &H7, &H8, &H9, &HA, &HB, &HC, &HD, &HE, &HF}
+    Private Shared _IV() As Byte = {&H0, &H1, &H2, &H3, &H4, &H5, &H6, &H7, &H8, &H9, &HA, &HB, &HC, &HD, &HE, &HF}
+
+    Public Function BlockSize() As Integer
+        Dim AlgForSize As New RijndaelManaged
+        BlockSize = AlgForSize.BlockSize
+    End Function
+
+    Public Function KeySize() As Integer
+        Dim AlgForSize As New RijndaelManaged
+        KeySize = AlgForSize.KeySize
+    End Function
+
+    ' Decrypts a Base64 string and returns result as a string.
+    Public Shared Function Decrypt(ByVal data As String) As String
+
+        ' check for 'packet'
+        If (data.StartsWith("<packet>") = True) Then
+            data = data.Replace("<packet>", "")
+            data = data.Replace("</packet>", "")
+        End If
+
+        Dim byteData As Byte() = Convert.FromBase64String(data)
+        Dim rm As RijndaelManaged
+        Dim enc As UTF8Encoding = New UTF8Encoding()
+
+        Dim encstream As MemoryStream = New MemoryStream(byteData, 0, byteData.Length)
+        Dim cstream As CryptoStream
+        Dim get_result As StreamReader
+        Dim pool As String
+
+        rm = New RijndaelManaged()
+        cstream = New CryptoStream(encstream, rm.CreateDecryptor(Rijndael._Key, Rijndael._IV), CryptoStreamMode.Read)
+        get_result = New StreamReader(cstream)
+        pool = get_result.ReadToEnd()
+        Return pool
+
+    End Function
+
+    ' Encrypts a string and returns result as a Base64 string.
+    Public Shared Function Encrypt(ByVal data As String) As String
+
+        Try
+            Dim enc As UTF8Encoding = New UTF8Encoding()
+            Dim dataAsBytes() As Byte = enc.GetBytes(data)
+            Dim str As MemoryStream = New MemoryStream()
+            Dim rm As RijndaelManaged = New RijndaelManaged()
+            Dim cstream As CryptoStream = New CryptoStream(str, rm.CreateEncryptor(_Key, _IV), CryptoStreamMode.Write)
+            cstream.Write(dataAsBytes, 0, dataAsBytes.Length)
+            cstream.FlushFinalBlock()
+            Return Convert.ToBase64String(str.GetBuffer(), 0, CInt(str.Length))
+        Catch ex As Exception
+            Throw ex
+        End Try
+
+    End Function
+
+
+End Class
