@@ -138,8 +138,8 @@ Public Class Passform
         Else
             Try
                 If Form1.ComboBox1.SelectedItem = "DES" Then
-                    Form1.Timer1.Start()
                     Encryption.Decode1(tb_pwd1.Text, Form1.RichTextBox1.Text)
+                    Form1.Timer1.Start()
                     tmr_fade.Start()
                 ElseIf Form1.ComboBox1.SelectedItem = "AES (Rijndael)" Then
                     If Len(tb_pwd3.Text) > 16 Then
@@ -150,8 +150,8 @@ Public Class Passform
                     For i As Integer = Len(tb_pwd3.Text) To 15
                         password3 &= "Q"
                     Next
-                    Form1.Timer1.Start()
                     My.Settings.text = RijndaelSimple.Decrypt(Form1.RichTextBox1.Text, tb_pwd1.Text, tb_pwd2.Text, "SHA1", 14, password3, 256)
+                    Form1.Timer1.Start()
                     tmr_fade.Start()
                 ElseIf Form1.ComboBox1.SelectedItem = "Fractal encryption" Then
                     If tb_pwd1.Text = "" Then
@@ -160,8 +160,8 @@ Public Class Passform
                     End If
                     If frxSender Is Nothing Then InitiateHandshake()
                     CurSeq = CurSeq + 1
-                    Form1.Timer1.Start()
                     My.Settings.text = frxReceiver.Decrypt(Form1.RichTextBox1.Text)
+                    Form1.Timer1.Start()
                     tmr_fade.Start()
                 End If
             Catch ex As Exception
