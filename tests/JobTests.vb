@@ -10,7 +10,7 @@ Public Class JobTests
     Private Const Plain As String = "First line 123" & vbLf & "Second: a+b=c? #1"
 
     ' Pumps messages until the condition holds, ten seconds at the most.
-    Friend Shared Sub PumpUntil(ByVal done As Func(Of Boolean))
+    Private Shared Sub PumpUntil(ByVal done As Func(Of Boolean))
         Dim watch As Stopwatch = Stopwatch.StartNew()
         While Not done() AndAlso watch.ElapsedMilliseconds < 10000
             System.Windows.Forms.Application.DoEvents()
@@ -20,7 +20,7 @@ Public Class JobTests
     End Sub
 
     ' Raises a mouse event on a control as a user's mouse would.
-    Friend Shared Sub RaiseMouse(ByVal control As Control, ByVal name As String)
+    Private Shared Sub RaiseMouse(ByVal control As Control, ByVal name As String)
         GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
             .Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
