@@ -19,6 +19,7 @@ Public Class Form1
             'if DES is selected in combobox. In passform these tips are shown
             Passform.Label1.Text = "Tips for a secure password"
             Passform.lbl_title.Text = "DES"
+            Passform.txtnumber = False
             Passform.tb_pwd2.Enabled = False
             Passform.tb_pwd3.Enabled = False
             Passform.lbl_pwd2.Enabled = False
@@ -33,6 +34,8 @@ Public Class Form1
             Passform.lbl_pwd2.Enabled = False
             Passform.lbl_pwd3.Enabled = False
         ElseIf (ComboBox1.SelectedItem = "AES (Rijndael)") Then
+            Passform.Label1.Text = "Why have three passwords?"
+            Passform.txtnumber = False
             Passform.lbl_title.Text = "AES (Rijndael)"
             Passform.lbl_pwd2.Enabled = True
             Passform.tb_pwd2.Enabled = True
@@ -131,7 +134,13 @@ Public Class Form1
                 End If
             Else
                 If (ComboBox1.SelectedItem = "Rijndael Simple") Then
-                    RichTextBox1.Text = Rijndael.Decrypt(RichTextBox1.Text)
+                    Try
+                        RichTextBox1.Text = Rijndael.Decrypt(RichTextBox1.Text)
+                    Catch ex As Exception
+                        ' Timer1 stops first, or it would tick again while the message is open.
+                        Timer1.Enabled = False
+                        MessageBox.Show("The text is not encrypted with Rijndael Simple")
+                    End Try
                 ElseIf (ComboBox1.SelectedItem = "Basic Encryption") Then
                     RichTextBox1.Text = Basic_encryption.SimpleCrypt(RichTextBox1.Text)
                 Else

@@ -224,7 +224,8 @@ Public Class Passform
         Dim numLastByte As Double = CDbl(tb_pwd1.Text)
         Dim InitialPosition As Double = CDbl(tb_pwd1.Text)
         Dim InitialJump As Double = CDbl(tb_pwd1.Text)
-        Dim Filter As Integer = CInt(tb_pwd1.Text)
+        ' Only the filter's last byte is used, so a long number is taken modulo 256 to fit.
+        Dim Filter As Integer = CInt(CDbl(tb_pwd1.Text) Mod 256)
 
         frxSender = New FractalEncrypt(strEncryptionKey, numLastByte, InitialPosition, InitialJump, _
     Filter)

@@ -37,9 +37,13 @@ Public Class Rijndael
         Dim pool As String
 
         rm = New RijndaelManaged()
-        cstream = New CryptoStream(encstream, rm.CreateDecryptor(Rijndael._Key, Rijndael._IV), CryptoStreamMode.Read)
-        get_result = New StreamReader(cstream)
-        pool = get_result.ReadToEnd()
+        Using decryptor As ICryptoTransform = rm.CreateDecryptor(Rijndael._Key, Rijndael._IV)
+            cstream = New CryptoStream(encstream, decryptor, CryptoStreamMode.Read)
+            get_result = New StreamReader(cstream)
+            Using get_result
+                pool = get_result.ReadToEnd()
+            End Using
+        End Using
         Return pool
 
     End Function

@@ -25,6 +25,13 @@ Public Class JobTests
             .Invoke(control, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
     End Sub
 
+    ' Picks an algorithm as a click in the list does.
+    Private Shared Sub Choose(ByVal form As Form1, ByVal algorithm As String)
+        form.ComboBox1.SelectedItem = algorithm
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(form.ComboBox1, {EventArgs.Empty})
+    End Sub
+
     Private Shared Function ShowForm1(ByVal algorithm As String, ByVal text As String) As Form1
         Dim form As Form1 = MyProject.Forms.Form1
         form.Show()
@@ -39,6 +46,7 @@ Public Class JobTests
         If passwords.Length > 0 Then
             Dim pass As Passform = MyProject.Forms.Passform
             pass.tb_pwd1.Text = passwords(0)
+            Assert.Equal(passwords(0), pass.tb_pwd1.Text)
             If passwords.Length > 1 Then pass.tb_pwd2.Text = passwords(1)
             If passwords.Length > 2 Then pass.tb_pwd3.Text = passwords(2)
             pass.btn_signin.PerformClick()
@@ -89,11 +97,26 @@ Public Class JobTests
         Assert.Equal(Plain, Click(form, form.Button2))
         form.RichTextBox1.Text = "<packet>" & cipher & "</packet>"
         Assert.Equal(Plain, Click(form, form.Button2))
+        ' Text that is no cipher of it gives a message, which is closed here, and stays as it is.
+        Dim messages As Integer
+        Dim closer As New Timer With {.Interval = 50}
+        AddHandler closer.Tick, Sub()
+                                    For Each open As Form In System.Windows.Forms.Application.OpenForms
+                                        If open.GetType().Name = "MessageBoxForm" Then open.Close() : messages += 1 : Exit For
+                                    Next
+                                End Sub
+        closer.Start()
+        Assert.Equal(Plain, Click(form, form.Button2))
+        closer.Stop()
+        Assert.Equal(1, messages)
     End Sub
 
     <Fact>
     Public Sub DES_EncryptsAndDecryptsThroughPassform()
-        Dim form As Form1 = ShowForm1("DES", Plain)
+        ' Chosen while Passform is open for Fractal, DES still takes letters.
+        Dim form As Form1 = ShowForm1("Fractal encryption", Plain)
+        form.Button1.PerformClick()
+        Choose(form, "DES")
         Dim cipher As String = Click(form, form.Button1, "secret")
         Assert.NotEmpty(Convert.FromBase64String(cipher))
         Assert.Equal(Plain, Click(form, form.Button2, "secret"))
@@ -104,18 +127,22 @@ Public Class JobTests
         Dim form As Form1 = ShowForm1("Fractal encryption", Plain)
         form.Button1.PerformClick()
         Dim pass As Passform = MyProject.Forms.Passform
-        pass.tb_pwd1.Text = "12"
-        pass.tb_pwd1.Text = "12a"
-        Assert.Equal("12", pass.tb_pwd1.Text)
+        pass.tb_pwd1.Text = "123456789012"
+        pass.tb_pwd1.Text = "123456789012a"
+        Assert.Equal("123456789012", pass.tb_pwd1.Text)
         pass.btn_signin.PerformClick()
         PumpUntil(Function() pass.IsDisposed AndAlso Not form.Timer1.Enabled AndAlso Not form.Timer2.Enabled)
         Assert.NotEqual(Plain, form.RichTextBox1.Text)
-        Assert.Equal(Plain, Click(form, form.Button2, "12"))
+        Assert.Equal(Plain, Click(form, form.Button2, "123456789012"))
     End Sub
 
     <Fact>
     Public Sub AES_EncryptsAndDecryptsWithThreePasswords()
-        Dim form As Form1 = ShowForm1("AES (Rijndael)", Plain)
+        ' Chosen while Passform is open for Fractal, AES shows its own tip and takes letters.
+        Dim form As Form1 = ShowForm1("Fractal encryption", Plain)
+        form.Button1.PerformClick()
+        Choose(form, "AES (Rijndael)")
+        Assert.Equal("Why have three passwords?", MyProject.Forms.Passform.Label1.Text)
         Dim cipher As String = Click(form, form.Button1, "alpha", "salty", "vector")
         Assert.NotEmpty(Convert.FromBase64String(cipher))
         Assert.Equal(Plain, Click(form, form.Button2, "alpha", "salty", "vector"))
