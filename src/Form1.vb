@@ -6,7 +6,7 @@ Public Class Form1
     Dim darkgray As Boolean = False
     Dim silver As Boolean = False
     Dim lightgray As Boolean = False
-    Dim grainsboro As Boolean = False
+    Dim gainsboro As Boolean = False
     Dim white As Boolean = False
     Dim newPoint As New Point
 
@@ -105,12 +105,12 @@ Public Class Form1
             silver = False
         ElseIf (lightgray = True) Then
             RichTextBox1.ForeColor = Color.Gainsboro
-            grainsboro = True
+            gainsboro = True
             lightgray = False
-        ElseIf (grainsboro = True) Then
+        ElseIf (gainsboro = True) Then
             RichTextBox1.ForeColor = Color.WhiteSmoke
             whitesmoke = True
-            grainsboro = False
+            gainsboro = False
         ElseIf (whitesmoke = True) Then
             black = False
             dimgray = False
@@ -118,7 +118,7 @@ Public Class Form1
             darkgray = False
             silver = False
             lightgray = False
-            grainsboro = False
+            gainsboro = False
             ' Encrypt is set by the button that started the fade, so it must be written before
             ' Timer1 starts.
             If My.Settings.Encrypt = True Then
@@ -277,30 +277,30 @@ Public Class Form1
 
         End If
     End Sub
-    Dim a As Integer
-    Dim b As Integer
+    Dim mouseOffsetX As Integer
+    Dim mouseOffsetY As Integer
     ''' <summary>
     ''' The form has no border, so dragging its surface moves it. This stores the cursor's offset
     ''' from the form's top-left corner. Example: cursor at (500,300) with the form at (400,250)
-    ''' gives a=100, b=50.
+    ''' gives mouseOffsetX=100, mouseOffsetY=50.
     ''' </summary>
-    Private Sub Panel3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         'makes the form moveable
         'grabs the point where the user clicks when the form moves
-        a = MousePosition.X - Me.Location.X
-        b = MousePosition.Y - Me.Location.Y
+        mouseOffsetX = MousePosition.X - Me.Location.X
+        mouseOffsetY = MousePosition.Y - Me.Location.Y
     End Sub
 
     ''' <summary>
     ''' Subtracting the stored offset keeps the same point of the form under the cursor while the
     ''' left button is held.
     ''' </summary>
-    Private Sub Panel3_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             'while form moves, the x- and y values will stay the same
             newPoint = MousePosition
-            newPoint.X = newPoint.X - a
-            newPoint.Y = newPoint.Y - b
+            newPoint.X = newPoint.X - mouseOffsetX
+            newPoint.Y = newPoint.Y - mouseOffsetY
             Me.Location = newPoint
         End If
 
@@ -361,12 +361,12 @@ Public Class Form1
 
         ElseIf (whitesmoke = True) Then
             RichTextBox1.ForeColor = Color.Gainsboro
-            grainsboro = True
+            gainsboro = True
             whitesmoke = False
-        ElseIf (grainsboro = True) Then
+        ElseIf (gainsboro = True) Then
             RichTextBox1.ForeColor = Color.LightGray
             lightgray = True
-            grainsboro = False
+            gainsboro = False
         ElseIf (lightgray = True) Then
             RichTextBox1.ForeColor = Color.Silver
             silver = True
@@ -391,7 +391,7 @@ Public Class Form1
             darkgray = False
             silver = False
             lightgray = False
-            grainsboro = False
+            gainsboro = False
             Timer2.Enabled = False
         Else
 
