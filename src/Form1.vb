@@ -160,9 +160,7 @@ Public Class Form1
         Dim fadeValue As Double = 0.05
         'if opacity is 1 value (default) the timer stops
         'This is in case the user wants to close the form
-        While tmr_fade.Enabled = True
-            Return
-        End While
+        If tmr_fade.Enabled = True Then Return
         ' Starting from 0, twenty ticks of 0.05 reach 1.0, about 500 ms. Opacity is held within 0
         ' to 1 when set, so the equality test is reached.
         Me.Opacity += fadeValue
