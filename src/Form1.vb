@@ -19,7 +19,7 @@ Public Class Form1
             'if DES is selected in combobox. In passform these tips are shown
             Passform.Label1.Text = "Tips for a secure password"
             Passform.lbl_title.Text = "DES"
-            Passform.txtnumber = False
+            Passform.numbersOnly = False
             Passform.tb_pwd2.Enabled = False
             Passform.tb_pwd3.Enabled = False
             Passform.lbl_pwd2.Enabled = False
@@ -27,7 +27,7 @@ Public Class Form1
 
         ElseIf (ComboBox1.SelectedItem = "Fractal encryption") Then
             Passform.Label1.Text = "Numbers only!"
-            Passform.txtnumber = True
+            Passform.numbersOnly = True
             Passform.lbl_title.Text = "Fractal encryption"
             Passform.tb_pwd2.Enabled = False
             Passform.tb_pwd3.Enabled = False
@@ -35,7 +35,7 @@ Public Class Form1
             Passform.lbl_pwd3.Enabled = False
         ElseIf (ComboBox1.SelectedItem = "AES (Rijndael)") Then
             Passform.Label1.Text = "Why have three passwords?"
-            Passform.txtnumber = False
+            Passform.numbersOnly = False
             Passform.lbl_title.Text = "AES (Rijndael)"
             Passform.lbl_pwd2.Enabled = True
             Passform.tb_pwd2.Enabled = True

@@ -5,9 +5,9 @@ Public Class FractalEncrypt
     Private ReadOnly EncryptionKey, LastByte, Position, Jump As Double
     Private ReadOnly Filter As Integer
 
-    Public Sub New(ByVal strEncryptionKey As Double, ByVal numLastByte As Double, ByVal InitialPosition As Double, _
+    Public Sub New(ByVal EncryptionKey As Double, ByVal numLastByte As Double, ByVal InitialPosition As Double, _
                    ByVal InitialJump As Double, ByVal Filter As Integer)
-        EncryptionKey = strEncryptionKey
+        Me.EncryptionKey = EncryptionKey
         LastByte = numLastByte
         Position = InitialPosition
         Jump = InitialJump

@@ -1,10 +1,10 @@
 Public Class Passform
     Private frxSender, frxReceiver As FractalEncrypt
     Private CurSeq As Integer
-    Private txtnumbertxt As String
+    Private lastNumericText As String
     Private newPoint As Point = New Point
     Private mouseOffsetX, mouseOffsetY As Integer
-    Public txtnumber As Boolean = False
+    Public numbersOnly As Boolean = False
 
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
@@ -19,14 +19,14 @@ Public Class Passform
     End Sub
 
     Private Sub Passform_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        txtnumber = False
+        numbersOnly = False
         If Form1.ComboBox1.SelectedItem = "AES (Rijndael)" Then
             lbl_pwd3.Enabled = True
             tb_pwd3.Enabled = True
         End If
         If Form1.ComboBox1.SelectedItem = "Fractal encryption" Then
-            txtnumber = True
-            txtnumbertxt = tb_pwd1.Text
+            numbersOnly = True
+            lastNumericText = tb_pwd1.Text
         End If
 
         tb_pwd1.Focus()
@@ -129,10 +129,10 @@ Public Class Passform
                 End If
                 If frxSender Is Nothing Then InitiateHandshake()
                 CurSeq = CurSeq + 1
-                Dim TextToDecrypt As String = frxSender.Encrypt(Form1.RichTextBox1.Text, _
+                Dim EncryptedText As String = frxSender.Encrypt(Form1.RichTextBox1.Text, _
     CurSeq)
                 Form1.Timer1.Start()
-                My.Settings.text = Replace(TextToDecrypt, Chr(0), "#")
+                My.Settings.text = Replace(EncryptedText, Chr(0), "#")
                 tmr_fade.Start()
             End If
         Else
@@ -220,33 +220,33 @@ Public Class Passform
     'creates a new code instance every call
     Private Sub InitiateHandshake()
 
-        Dim strEncryptionKey As Double = CDbl(tb_pwd1.Text)
+        Dim EncryptionKey As Double = CDbl(tb_pwd1.Text)
         Dim numLastByte As Double = CDbl(tb_pwd1.Text)
         Dim InitialPosition As Double = CDbl(tb_pwd1.Text)
         Dim InitialJump As Double = CDbl(tb_pwd1.Text)
         ' Only the filter's last byte is used, so a long number is taken modulo 256 to fit.
         Dim Filter As Integer = CInt(CDbl(tb_pwd1.Text) Mod 256)
 
-        frxSender = New FractalEncrypt(strEncryptionKey, numLastByte, InitialPosition, InitialJump, _
+        frxSender = New FractalEncrypt(EncryptionKey, numLastByte, InitialPosition, InitialJump, _
     Filter)
         CurSeq = 0
-        frxReceiver = New FractalEncrypt(strEncryptionKey, numLastByte, InitialPosition, _
+        frxReceiver = New FractalEncrypt(EncryptionKey, numLastByte, InitialPosition, _
     InitialJump, Filter)
     End Sub
 
     Private Sub tb_pwd1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_pwd1.TextChanged
 
-        If txtnumber = True Then
-            Dim LenghOfText As Integer = Len(tb_pwd1.Text)
+        If numbersOnly = True Then
+            Dim LengthOfText As Integer = Len(tb_pwd1.Text)
             If tb_pwd1.Text = "" Then
 
             Else
                 If Not IsNumeric(tb_pwd1.Text) Then
-                    tb_pwd1.Text = txtnumbertxt
-                    tb_pwd1.SelectionStart = LenghOfText
+                    tb_pwd1.Text = lastNumericText
+                    tb_pwd1.SelectionStart = LengthOfText
                 End If
-                txtnumbertxt = tb_pwd1.Text
-                tb_pwd1.SelectionStart = LenghOfText
+                lastNumericText = tb_pwd1.Text
+                tb_pwd1.SelectionStart = LengthOfText
             End If
         End If
 
