@@ -49,8 +49,7 @@ Public Class Passform
 
     Private Sub tmr_fade_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmr_fade.Tick
 
-        Dim i As Double = 0.05
-        Opacity -= i
+        Opacity -= 0.05
         If Opacity = 0 Then
             Close()
             tmr_fade.Stop()
@@ -92,9 +91,8 @@ Public Class Passform
 
     Private Sub tmr_appear_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmr_appear.Tick
 
-        Dim i As Double = 0.05
         If tmr_fade.Enabled Then Exit Sub
-        Opacity += i
+        Opacity += 0.05
         If Opacity = 1 Then
             tmr_appear.Stop()
         End If
