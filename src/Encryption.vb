@@ -13,14 +13,14 @@ Module Encryption
     End Function
 
     ' Encrypts the text and puts the ciphertext, as Base64, into My.Settings.text.
-    Public Sub Encoding1(ByVal password As String, ByVal text As String)
+    Public Sub Encrypt(ByVal password As String, ByVal text As String)
         Dim data() As Byte = Encoding.UTF8.GetBytes(text)
         My.Settings.text = Convert.ToBase64String(CreateDES(password).CreateEncryptor().TransformFinalBlock(data, 0, data.Length))
     End Sub
 
     ' Decrypts Base64 ciphertext into My.Settings.text. A wrong password throws, from the padding
     ' or from bytes that are no UTF-8.
-    Public Sub Decode1(ByVal password As String, ByVal text As String)
+    Public Sub Decrypt(ByVal password As String, ByVal text As String)
         Dim data() As Byte = Convert.FromBase64String(text)
         My.Settings.text = New UTF8Encoding(False, True).GetString(CreateDES(password).CreateDecryptor().TransformFinalBlock(data, 0, data.Length))
     End Sub

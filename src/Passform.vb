@@ -105,7 +105,7 @@ Public Class Passform
             If Form1.ComboBox1.SelectedItem = "DES" Then
                 Form1.Timer1.Start()
                 tmr_fade.Start()
-                Encryption.Encoding1(tb_pwd1.Text, Form1.RichTextBox1.Text)
+                Encryption.Encrypt(tb_pwd1.Text, Form1.RichTextBox1.Text)
             ElseIf Form1.ComboBox1.SelectedItem = "AES (Rijndael)" Then
                 Dim password3 As String = tb_pwd3.Text
                 For i As Integer = Len(tb_pwd3.Text) To 15
@@ -136,7 +136,7 @@ Public Class Passform
         Else
             Try
                 If Form1.ComboBox1.SelectedItem = "DES" Then
-                    Encryption.Decode1(tb_pwd1.Text, Form1.RichTextBox1.Text)
+                    Encryption.Decrypt(tb_pwd1.Text, Form1.RichTextBox1.Text)
                     Form1.Timer1.Start()
                     tmr_fade.Start()
                 ElseIf Form1.ComboBox1.SelectedItem = "AES (Rijndael)" Then

@@ -7,10 +7,10 @@ Public Class RuleTests
 
     <Fact>
     Public Sub DES_WrongPasswordOrNoCiphertextThrows()
-        Encryption.Encoding1("right", Plain)
+        Encryption.Encrypt("right", Plain)
         Dim cipher As String = Encryption_application.My.MySettings.Default.text
-        Assert.ThrowsAny(Of Exception)(Sub() Encryption.Decode1("wrong", cipher))
-        Assert.ThrowsAny(Of Exception)(Sub() Encryption.Decode1("right", Plain))
+        Assert.ThrowsAny(Of Exception)(Sub() Encryption.Decrypt("wrong", cipher))
+        Assert.ThrowsAny(Of Exception)(Sub() Encryption.Decrypt("right", Plain))
     End Sub
 
     <Fact>
