@@ -29,22 +29,21 @@ Public Class Rijndael
 
         Dim byteData As Byte() = Convert.FromBase64String(data)
         Dim rm As RijndaelManaged
-        Dim enc As UTF8Encoding = New UTF8Encoding()
 
         Dim encstream As MemoryStream = New MemoryStream(byteData, 0, byteData.Length)
         Dim cstream As CryptoStream
-        Dim get_result As StreamReader
-        Dim pool As String
+        Dim reader As StreamReader
+        Dim decrypted As String
 
         rm = New RijndaelManaged()
         Using decryptor As ICryptoTransform = rm.CreateDecryptor(Rijndael._Key, Rijndael._IV)
             cstream = New CryptoStream(encstream, decryptor, CryptoStreamMode.Read)
-            get_result = New StreamReader(cstream)
-            Using get_result
-                pool = get_result.ReadToEnd()
+            reader = New StreamReader(cstream)
+            Using reader
+                decrypted = reader.ReadToEnd()
             End Using
         End Using
-        Return pool
+        Return decrypted
 
     End Function
 
@@ -54,12 +53,12 @@ Public Class Rijndael
         Try
             Dim enc As UTF8Encoding = New UTF8Encoding()
             Dim dataAsBytes() As Byte = enc.GetBytes(data)
-            Dim str As MemoryStream = New MemoryStream()
+            Dim encstream As MemoryStream = New MemoryStream()
             Dim rm As RijndaelManaged = New RijndaelManaged()
-            Dim cstream As CryptoStream = New CryptoStream(str, rm.CreateEncryptor(_Key, _IV), CryptoStreamMode.Write)
+            Dim cstream As CryptoStream = New CryptoStream(encstream, rm.CreateEncryptor(_Key, _IV), CryptoStreamMode.Write)
             cstream.Write(dataAsBytes, 0, dataAsBytes.Length)
             cstream.FlushFinalBlock()
-            Return Convert.ToBase64String(str.GetBuffer(), 0, CInt(str.Length))
+            Return Convert.ToBase64String(encstream.GetBuffer(), 0, CInt(encstream.Length))
         Catch ex As Exception
             Throw ex
         End Try
